@@ -20,7 +20,7 @@ Public Class frmPocketShrink
     '*******************************************************
     '* Application Path to ensure proper loading of files *
     '*******************************************************
-    Friend Shared g_strApplicationPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+    Friend Shared g_strApplicationPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
     '***************************************************************
     '* These vectors hold the default grammers and default replies *
