@@ -70,7 +70,7 @@ Public Class frmPocketShrink
 
         Dim intLocaleOfSubject As Integer
         Dim strResponseString As String
-        Dim intPositionOfSlash As Integer
+        Dim intPositionOfPercent As Integer
 
         txtInput.Text = ""
 
@@ -84,8 +84,8 @@ Public Class frmPocketShrink
             If intLocaleOfSubject > 0 Then
                 'pick a signature of response
                 strResponseString = item.Response.Item(Int(Rnd() * item.Response.Count))
-                intPositionOfSlash = InStr(strResponseString, "%")
-                If intPositionOfSlash > 0 Then
+                intPositionOfPercent = InStr(strResponseString, "%")
+                If intPositionOfPercent > 0 Then
                     ' Only a "%" preceded by a space is replaced, with the input that follows the
                     ' subject. Example: subject "mother " in "my mother hates me " is found at 4,
                     ' so Substring(4 - 1 + 7) gives "hates me ".
